@@ -14,7 +14,7 @@ Partial Public Class TagPrintForm
 
     End Sub
 
-    Private Sub sub画面初期化(ByVal blnKeyInit As Boolean)
+    Private Sub sub画面初期化(Optional ByVal blnKeyInit As Boolean = False)
         With Me
             .btn01.Visible = True
             .btn02.Visible = False
@@ -257,7 +257,7 @@ Partial Public Class TagPrintForm
     End Sub
 
 #Region "Sub Other"
-    Private Sub subTANTO_Get(ByVal blnCheck As Boolean)
+    Private Sub subTANTO_Get(Optional ByVal blnCheck As Boolean = False)
         Dim lngTANTO_Name As Long
         Dim blnFind As Boolean
 
