@@ -314,7 +314,7 @@ Partial Public Class TagPrintForm
 
         '担当者データの取得
         Call subTANTO_Get()
-        CntHP.mcntHP_NAME(8) = glngIni担当者.ToString
+        CntHP.mcntHP_NAME(8) = Format(glngIni担当者, "00000")
         ' This loop ends only once subTANTO_Get leaves a positive staff code in slot 8. CLng
         ' throws if the slot holds non-numeric text.
         Do While CLng(CntHP.mcntHP_NAME(8)) <= 0

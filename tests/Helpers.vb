@@ -1,0 +1,178 @@
+Imports System.Collections.Concurrent
+Imports System.Runtime.ExceptionServices
+Imports System.Text
+Imports System.Text.RegularExpressions
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>Runs every test body on one STA thread, as the program's own UI thread would.</summary>
+Friend Module Ui
+    Private ReadOnly mQueue As New BlockingCollection(Of Action)
+    Private ReadOnly mThread As Thread = StartThread()
+
+    Private Function StartThread() As Thread
+        Dim t As New Thread(Sub()
+                                For Each work As Action In mQueue.GetConsumingEnumerable()
+                                    work()
+                                Next
+                            End Sub) With {.IsBackground = True}
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        Return t
+    End Function
+
+    Sub Run(ByVal body As Action)
+        Dim err As Exception = Nothing
+        Using done As New ManualResetEventSlim
+            mQueue.Add(Sub()
+                           Try
+                               body()
+                           Catch ex As Exception
+                               err = ex
+                           End Try
+                           For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                               If TypeOf frm Is TagPrintForm Then frm.Close()
+                           Next
+                           done.Set()
+                       End Sub)
+            If Not done.Wait(TimeSpan.FromSeconds(90)) Then Throw New TimeoutException("the UI thread did not finish")
+        End Using
+        If err IsNot Nothing Then ExceptionDispatchInfo.Capture(err).Throw()
+    End Sub
+
+    ''' <summary>Lets the form handle its pending events for a while.</summary>
+    Sub Pump(Optional ByVal intMilliseconds As Integer = 300)
+        Dim limit As Date = Now.AddMilliseconds(intMilliseconds)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While Now < limit
+    End Sub
+
+    ''' <summary>Restores the shipped settings and the test rows, then opens the main screen.</summary>
+    Function StartForm(Optional ByVal setup As Action = Nothing) As TagPrintForm
+        Settings.Restore()
+        Db.Reset()
+        If setup IsNot Nothing Then setup()
+        Dim frm As New TagPrintForm
+        frm.Show()
+        Pump()
+        Return frm
+    End Function
+
+    Function AppDir() As String
+        Return Application.StartupPath
+    End Function
+End Module
+
+''' <summary>
+''' Answers the modal forms that a test's steps open, in order, and records what the message boxes say.
+''' A message box left without an answer gets its first button (OK or Yes); another form, Cancel.
+''' </summary>
+Friend Class Dialogs
+    Implements IDisposable
+
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly mAnswers As New Queue(Of Action(Of Form))
+    Private ReadOnly mTimer As New System.Windows.Forms.Timer With {.Interval = 50}
+    Private mHandled As Form
+
+    Sub New(ParamArray answers() As Action(Of Form))
+        For Each answer As Action(Of Form) In answers
+            mAnswers.Enqueue(answer)
+        Next
+        AddHandler mTimer.Tick, AddressOf Tick
+        mTimer.Start()
+    End Sub
+
+    Private Sub Tick(sender As Object, e As EventArgs)
+        If mHandled IsNot Nothing AndAlso mHandled.Visible Then Return
+        mHandled = Nothing
+        For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not frm.Visible OrElse Not frm.Modal Then Continue For
+            mHandled = frm
+            Dim isMessage As Boolean = frm.GetType().Name = "MessageBoxForm"
+            If isMessage Then Messages.Add(MessageText(frm))
+            If mAnswers.Count > 0 Then
+                mAnswers.Dequeue()(frm)
+            ElseIf isMessage Then
+                Button(frm, 0).PerformClick()
+            Else
+                frm.DialogResult = DialogResult.Cancel
+            End If
+            Return
+        Next
+    End Sub
+
+    Shared Function MessageText(ByVal frm As Form) As String
+        Return CStr(frm.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm))
+    End Function
+
+    ''' <summary>The message box's buttons from the left: OK, or Yes then No.</summary>
+    Shared Function Button(ByVal frm As Form, ByVal index As Integer) As Button
+        Return frm.Controls.OfType(Of Button).OrderBy(Function(b) b.Left).ElementAt(index)
+    End Function
+
+    Shared ReadOnly Property Yes As Action(Of Form) = Sub(frm) Button(frm, 0).PerformClick()
+    Shared ReadOnly Property No As Action(Of Form) = Sub(frm) Button(frm, 1).PerformClick()
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        mTimer.Dispose()
+    End Sub
+End Class
+
+''' <summary>The test rows (data.sql) in the database that the shipped settings name.</summary>
+Friend Module Db
+    Function ConnectionString() As String
+        Dim comm As New clsCommDB.mclsCommDB With {.mstrPATH = AppDir()}
+        comm.pfc共通開始(Nothing)
+        Return comm.Xml初期設定.Xmlオラクル
+    End Function
+
+    Sub Execute(ByVal strSQL As String)
+        Using conn As New Npgsql.NpgsqlConnection(ConnectionString())
+            conn.Open()
+            Using cmd As New Npgsql.NpgsqlCommand(strSQL, conn)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Function Scalar(ByVal strSQL As String) As Object
+        Using conn As New Npgsql.NpgsqlConnection(ConnectionString())
+            conn.Open()
+            Using cmd As New Npgsql.NpgsqlCommand(strSQL, conn)
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    Sub Reset()
+        Execute(File.ReadAllText(Path.Combine(AppDir(), "data.sql")))
+    End Sub
+End Module
+
+''' <summary>The settings files in the build output, restored from the shipped ones before each start.</summary>
+Friend Module Settings
+    Private ReadOnly mEncoding As Encoding = Encoding.GetEncoding("Shift_JIS")
+
+    Public ReadOnly Property CommonFile As String = Path.Combine(AppDir(), "Ini", "初期設定.xml")
+    Public ReadOnly Property MyIniFile As String = Path.Combine(AppDir(), "Ini", "H0310YA_タグ印刷.xml")
+
+    Sub Restore()
+        For Each strFile As String In Directory.GetFiles(Path.Combine(AppDir(), "IniShipped"))
+            File.Copy(strFile, Path.Combine(AppDir(), "Ini", Path.GetFileName(strFile)), True)
+        Next
+    End Sub
+
+    Function GetValue(ByVal strFile As String, ByVal strName As String) As String
+        Return Regex.Match(File.ReadAllText(strFile, mEncoding), "<" & strName & ">(.*?)</" & strName & ">").Groups(1).Value
+    End Function
+
+    Sub SetValue(ByVal strFile As String, ByVal strName As String, ByVal strValue As String)
+        Dim strText As String = File.ReadAllText(strFile, mEncoding)
+        strText = Regex.Replace(strText, "<" & strName & "\s*/>|<" & strName & ">.*?</" & strName & ">", "<" & strName & ">" & strValue & "</" & strName & ">")
+        File.WriteAllText(strFile, strText, mEncoding)
+    End Sub
+End Module
