@@ -23,8 +23,14 @@ Namespace clsTAGTR
         Public mintGYO As Integer
         Public mintMGYO As Integer
 
-        ''' <summary>Replaces the table's rows with the query's; their count, or -1 when the query fails.</summary>
+        ''' <summary>
+        ''' Replaces the table's rows with the query's and returns their count, -1 when the query fails.
+        ''' Under Mono a grid bound to the table loses track of rows replaced under it, so the program's
+        ''' grid (gdgvTag) lets go of the table meanwhile and binds it again after.
+        ''' </summary>
         Public Function FncSQL_DataTable_EXEC(ByVal strSQL As String, ByVal table As DataTable) As Integer
+            Dim grid As DataGridView = If(gdgvTag IsNot Nothing AndAlso gdgvTag.DataSource Is table, gdgvTag, Nothing)
+            If grid IsNot Nothing Then grid.DataSource = Nothing
             table.Clear()
             Try
                 Using cmd As DbCommand = Me.NewCommand(strSQL)
@@ -32,10 +38,12 @@ Namespace clsTAGTR
                         table.Load(reader)
                     End Using
                 End Using
+                Return table.Rows.Count
             Catch ex As Exception
                 Return -1
+            Finally
+                If grid IsNot Nothing Then grid.DataSource = table
             End Try
-            Return table.Rows.Count
         End Function
 
         ''' <summary>
