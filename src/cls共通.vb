@@ -68,8 +68,10 @@ Namespace cls共通
             CancelButton = btnCancel
         End Sub
 
-        Protected Overrides Sub OnShown(e As EventArgs)
-            MyBase.OnShown(e)
+        ' Each showing starts empty.
+        Protected Overrides Sub OnVisibleChanged(e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            If Not Visible Then Return
             txtPassWord.Text = ""
             txtPassWord.Focus()
         End Sub
