@@ -86,6 +86,11 @@ Partial Public Class TagPrintForm
         End If
     End Sub
 
+    ' Under Mono a check box click raises no CurrentCellDirtyStateChanged, so its content click commits.
+    Private Sub dgvTAG_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvTAG.CellContentClick
+        If e.ColumnIndex = 9 Then dgvTAG.CommitEdit(DataGridViewDataErrorContexts.Commit)
+    End Sub
+
     Private Sub dgvSyohn_SelectionChanged(sender As Object, e As EventArgs) Handles dgvTAG.SelectionChanged
         ' SelectedRows counts whole selected rows only. Single selected cells are not counted.
         lbl選択件数.Text = dgvTAG.SelectedRows.Count.ToString '選択された行の数を取得

@@ -649,7 +649,6 @@ Partial Class TagPrintForm
         Me.MEMO1.DataPropertyName = "MEMO1"
         Me.MEMO1.HeaderText = "備考１"
         Me.MEMO1.Name = "MEMO1"
-        Me.MEMO1.ReadOnly = True
         Me.MEMO1.Width = 150
         '
         'MEMO2
@@ -657,7 +656,6 @@ Partial Class TagPrintForm
         Me.MEMO2.DataPropertyName = "MEMO2"
         Me.MEMO2.HeaderText = "備考２"
         Me.MEMO2.Name = "MEMO2"
-        Me.MEMO2.ReadOnly = True
         Me.MEMO2.Width = 150
         '
         'KOSU

@@ -176,3 +176,41 @@ Friend Module Settings
         File.WriteAllText(strFile, strText, mEncoding)
     End Sub
 End Module
+
+''' <summary>Key presses sent through the program's message loop, as the keyboard sends them.</summary>
+Friend Module Keyboard
+    Private ReadOnly mXplatUI As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI")
+    Private ReadOnly mMsg As Type = GetType(Control).Assembly.GetType("System.Windows.Forms.Msg")
+    Private ReadOnly mPostMessage As Reflection.MethodInfo = mXplatUI.GetMethod("PostMessage",
+        Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public, Nothing,
+        New Type() {GetType(IntPtr), mMsg, GetType(IntPtr), GetType(IntPtr)}, Nothing)
+
+    Private Sub Post(ByVal ctrl As Control, ByVal intMsg As Integer, ByVal intW As Integer, Optional ByVal intL As Integer = 0)
+        mPostMessage.Invoke(Nothing, New Object() {ctrl.Handle, [Enum].ToObject(mMsg, intMsg), New IntPtr(intW), New IntPtr(intL)})
+    End Sub
+
+    ''' <summary>A left click at a point of the control.</summary>
+    Sub Click(ByVal ctrl As Control, ByVal pt As Point)
+        Post(ctrl, &H201, 1, pt.Y << 16 Or pt.X)
+        Post(ctrl, &H202, 0, pt.Y << 16 Or pt.X)
+        Pump(100)
+    End Sub
+
+    ''' <summary>Presses the keys on the focused control (the loop makes the characters).</summary>
+    Sub Press(ByVal frm As Form, ParamArray keys() As Keys)
+        For Each key As Keys In keys
+            Dim ctrl As Control = frm.ActiveControl
+            While TypeOf ctrl Is ContainerControl AndAlso CType(ctrl, ContainerControl).ActiveControl IsNot Nothing
+                ctrl = CType(ctrl, ContainerControl).ActiveControl
+            End While
+            Post(ctrl, &H100, key)
+            Post(ctrl, &H101, key)
+            Pump(50)
+        Next
+    End Sub
+
+    ''' <summary>Types digits and letters on the focused control.</summary>
+    Sub Type(ByVal frm As Form, ByVal strText As String)
+        Press(frm, strText.ToUpper().Select(Function(c) CType(AscW(c), Keys)).ToArray())
+    End Sub
+End Module

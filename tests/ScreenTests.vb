@@ -1,0 +1,101 @@
+''' <summary>The condition fields, grid editing, the print program update and the command line (issue 7).</summary>
+Public Class ScreenTests
+
+    ''' <summary>Visible and inside the part of its group box that the form shows.</summary>
+    Private Shared Function Seen(ByVal ctrl As Control) As Boolean
+        Return ctrl.Visible AndAlso ctrl.Top + ctrl.Height \ 2 < ctrl.Parent.Height
+    End Function
+
+    ''' <summary>A pick from the combo box's list, committed as a click on an item commits it.</summary>
+    Private Shared Sub PickItem(ByVal combo As ComboBox, ByVal index As Integer)
+        combo.SelectedIndex = index
+        GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(combo, {EventArgs.Empty})
+        Pump(50)
+    End Sub
+
+    Private Shared Sub ClickCell(ByVal grid As DataGridView, ByVal row As Integer, ByVal column As String)
+        grid.FirstDisplayedScrollingColumnIndex = grid.Columns(column).Index
+        Pump(50)
+        Dim rect As Rectangle = grid.GetCellDisplayRectangle(grid.Columns(column).Index, row, False)
+        Click(grid, New Point(rect.X + rect.Width \ 2, rect.Y + rect.Height \ 2))
+    End Sub
+
+    Private Shared Function Focused(ByVal frm As TagPrintForm) As String
+        Return frm.ActiveControl.Name
+    End Function
+
+    <Fact>
+    Public Sub ConditionFieldsShowNamesAndEnterUpAndDownMoveOn()
+        Ui.Run(Sub()
+                   Dim frm As TagPrintForm = StartForm()
+                   Assert.False(Seen(frm.txtTenpo_From))
+                   Assert.False(Seen(frm.txtSiire))
+                   Assert.Equal("cboLayout", Focused(frm))
+                   Press(frm, Keys.Enter)
+                   Assert.Equal("txt品番", Focused(frm))
+                   Press(frm, Keys.Down)
+                   Assert.Equal("txtSiire_From", Focused(frm))
+                   Type(frm, "20")
+                   Press(frm, Keys.Enter)
+                   Assert.Equal("メーカーB", frm.lblSiireNM_From.Text)
+                   Assert.Equal("txtSiire_To", Focused(frm))
+                   Press(frm, Keys.Up)
+                   Assert.Equal("txtSiire_From", Focused(frm))
+                   Type(frm, "99")
+                   Press(frm, Keys.Down)
+                   Assert.Equal("未登録", frm.lblSiireNM_From.Text)
+                   PickItem(frm.cboSiire_From, 0)
+                   Assert.Equal("10", frm.txtSiire_From.Text)
+                   Assert.Equal("メーカーA", frm.lblSiireNM_From.Text)
+                   Assert.Equal("txtSiire_To", Focused(frm))
+                   frm.cboData.Focus()
+                   Press(frm, Keys.Enter)
+                   Assert.Equal("btn11", Focused(frm))
+                   frm.Close()
+
+                   frm = StartForm(Sub()
+                                       Settings.SetValue(Settings.MyIniFile, "XmlTenpo", "1")
+                                       Settings.SetValue(Settings.MyIniFile, "XmlSiire_Denp", "1")
+                                   End Sub)
+                   Assert.True(Seen(frm.txtTenpo_From))
+                   Assert.True(Seen(frm.txtSiire))
+                   Assert.Equal("本店", frm.lblTenpoNM_From.Text)
+                   frm.cboData.Focus()
+                   Press(frm, Keys.Enter)
+                   Assert.Equal("txtTenpo_From", Focused(frm))
+                   PickItem(frm.cboTenpo_From, 1)
+                   Assert.Equal("2", frm.txtTenpo_From.Text)
+                   Assert.Equal("駅前店", frm.lblTenpoNM_From.Text)
+                   Assert.Equal("txtTenpo_To", Focused(frm))
+                   Type(frm, "2")
+                   Press(frm, Keys.Enter)
+                   Assert.Equal("駅前店", frm.lblTenpoNM_To.Text)
+                   Assert.Equal("txtSiire", Focused(frm))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GridCountsTakeDigitsMemosTakeTextAndTheCompleteBoxCommitsAtOnce()
+        Ui.Run(Sub()
+                   Using New Dialogs()
+                       Dim frm As TagPrintForm = StartForm()
+                       frm.btn11.PerformClick()
+                       Dim grid As DataGridView = frm.dgvTAG
+                       ClickCell(grid, 0, "MAISUU")
+                       Press(frm, Keys.End, Keys.Back)
+                       Assert.Equal("0", grid.EditingControl.Text)
+                       Type(frm, "a7")
+                       Assert.Equal("7", grid.EditingControl.Text)
+                       ClickCell(grid, 0, "MEMO1")
+                       Assert.Equal(7, CInt(grid.Rows(0).Cells("MAISUU").Value))
+                       Press(frm, Keys.End)
+                       Type(frm, "a7")
+                       Assert.Equal("メモa7", grid.EditingControl.Text)
+
+                       ClickCell(grid, 1, "Complete")
+                       Assert.True(CBool(grid.Rows(1).Cells("Complete").Value))
+                   End Using
+               End Sub)
+    End Sub
+
+End Class
