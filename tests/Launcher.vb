@@ -4,7 +4,6 @@
 ''' </summary>
 Friend Module Launcher
     Sub Main()
-        Settings.Restore()
         Dim frm As New TagPrintForm
         frm.Show()
         Pump(1500)

@@ -98,4 +98,62 @@ Public Class ScreenTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ThePrintProgramUpdateCopiesItToTheClientShare()
+        Dim share As String = "/tsclient/c/MATE"
+        Dim files() As String = {Path.Combine(AppDir(), "TS0310H2.exe"), Path.Combine(AppDir(), "clsLabelTag.dll")}
+        Try
+            Directory.CreateDirectory(Path.Combine(share, "Label"))
+            File.WriteAllText(Path.Combine(share, "Label", "YA0310Tag.Dat"), "old")
+            For Each strFile As String In files
+                File.WriteAllText(strFile, Path.GetFileName(strFile))
+            Next
+            Ui.Run(Sub()
+                       ' Debug mode (SYS_TYPE 0) hides the button.
+                       Assert.False(StartForm().btnDownLoadProg.Visible)
+                   End Sub)
+            Ui.Run(Sub()
+                       Using dialogs As New Dialogs()
+                           Dim frm As TagPrintForm = StartForm(Sub() Settings.SetValue(Settings.CommonFile, "XmlSYS_TYPE", "1"))
+                           Assert.True(frm.btnDownLoadProg.Visible)
+                           frm.btnDownLoadProg.PerformClick()
+                           Assert.Equal("プログラムをダウンロードし更新しました。", dialogs.Messages.Last())
+                           Assert.Equal("TS0310H2.exe", File.ReadAllText(Path.Combine(share, "TS0310H2.exe")))
+                           Assert.Equal("clsLabelTag.dll", File.ReadAllText(Path.Combine(share, "clsLabelTag.dll")))
+                           Assert.False(File.Exists(Path.Combine(share, "Label", "YA0310Tag.Dat")))
+                           File.Delete(files(1))
+                           frm.btnDownLoadProg.PerformClick()
+                           Assert.Equal("プログラムの更新に失敗しました。", dialogs.Messages.Last())
+                       End Using
+                   End Sub)
+        Finally
+            For Each strFile As String In files
+                File.Delete(strFile)
+            Next
+            Directory.Delete("/tsclient", True)
+        End Try
+    End Sub
+
+    Private Shared Function Launch(ByVal strArgs As String) As String
+        Dim info As New ProcessStartInfo("mono", "WelreNo.Tests.exe " & strArgs) With {
+            .WorkingDirectory = AppDir(), .UseShellExecute = False, .RedirectStandardOutput = True}
+        Using proc As Process = Process.Start(info)
+            Dim strOut As String = proc.StandardOutput.ReadToEnd()
+            Assert.True(proc.WaitForExit(60000))
+            Return strOut
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub TheCommandLineSetsDebugModeOrStartsTheTimer()
+        Settings.Restore()
+        Db.Reset()
+        Dim strOut As String = Launch("/M")
+        Assert.Contains("timer=False auto=True", strOut)
+        Settings.SetValue(Settings.CommonFile, "XmlSYS_TYPE", "1")
+        strOut = Launch("/asp=1")
+        Assert.Contains("F12=データ作成1", strOut)
+        Assert.Contains("timer=False auto=False", strOut)
+    End Sub
+
 End Class
