@@ -54,8 +54,8 @@ Partial Public Class TagPrintForm
             dgvTAG.ImeMode = ImeMode.Off
         End If
 
-        ' Columns 0 and 9 are addressed by position here, in CellMouseClick and in
-        ' CurrentCellDirtyStateChanged. Reordering the grid columns means changing all three.
+        ' Columns 0 and 9 are addressed by position here, in CellMouseClick, in
+        ' CurrentCellDirtyStateChanged and in CellContentClick. Reordering the grid columns means changing all four.
         Select Case intCol
             Case 0
                 lblMessage.Text = "発行枚数を確認、入力して下さい"

@@ -50,7 +50,7 @@ Namespace clsSNAME
             Return True
         End Function
 
-        ''' <summary>Fills a CD/NM table with the names of one MAIN (CD being SUB); lngCount gets their number.</summary>
+        ''' <summary>Fills a CD/NM table with the names of one MAIN (CD being SUB); lngCount gets their number (lngIndex is not used).</summary>
         Public Function fncMainDBTable(ByVal dtb As DataTable, ByVal intMain As Integer, ByRef lngCount As Long, ByRef lngIndex As Long) As Boolean
             If Not Me.FillCodeNameTable(dtb, "select SUB as CD, coalesce(NM, ' ') as NM from SNAME where KAISYA = @p0 and MAIN = @p1 order by SUB", mintKAISYA, intMain) Then Return False
             lngCount = dtb.Rows.Count
