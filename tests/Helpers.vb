@@ -34,6 +34,7 @@ Friend Module Ui
                            For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
                                If TypeOf frm Is TagPrintForm Then frm.Close()
                            Next
+                           If gobjCommDB.CommConnection IsNot Nothing Then gobjCommDB.CommConnection.Close()
                            done.Set()
                        End Sub)
             If Not done.Wait(TimeSpan.FromSeconds(90)) Then Throw New TimeoutException("the UI thread did not finish")
@@ -59,6 +60,15 @@ Friend Module Ui
         frm.Show()
         Pump()
         Return frm
+    End Function
+
+    ''' <summary>Restores the settings and the test rows, then runs the start-up as the form does; fncInitDB's message.</summary>
+    Function StartModule(Optional ByVal setup As Action = Nothing) As String
+        Settings.Restore()
+        Db.Reset()
+        If setup IsNot Nothing Then setup()
+        fncStartMain()
+        Return fncInitDB()
     End Function
 
     Function AppDir() As String
@@ -115,7 +125,6 @@ Friend Class Dialogs
     End Function
 
     Shared ReadOnly Property Yes As Action(Of Form) = Sub(frm) Button(frm, 0).PerformClick()
-    Shared ReadOnly Property No As Action(Of Form) = Sub(frm) Button(frm, 1).PerformClick()
 
     Public Sub Dispose() Implements IDisposable.Dispose
         mTimer.Dispose()
@@ -131,12 +140,7 @@ Friend Module Db
     End Function
 
     Sub Execute(ByVal strSQL As String)
-        Using conn As New Npgsql.NpgsqlConnection(ConnectionString())
-            conn.Open()
-            Using cmd As New Npgsql.NpgsqlCommand(strSQL, conn)
-                cmd.ExecuteNonQuery()
-            End Using
-        End Using
+        Scalar(strSQL)
     End Sub
 
     Function Scalar(ByVal strSQL As String) As Object

@@ -8,13 +8,10 @@ Public Class MasterTests
     <Fact>
     Public Sub StartUpReadsTheSwitchesTheTaxRateAndTheRounding()
         Ui.Run(Sub()
-                   Settings.Restore()
-                   Db.Reset()
-                   Db.Execute("INSERT INTO SNAME (KAISYA, MAIN, SUB, NM, VALUE1, VALUE2) VALUES (1, 999, 49, '', 1, 0), (1, 999, 50, '', 1, 0)," &
-                              " (1, 999, 60, '', 1, 0), (1, 999, 336, '', 1, 0), (1, 999, 257, '', 1, 0), (1, 999, 346, '', 4, 20)," &
-                              " (1, 354, 1, 'A原価', 0, 0), (1, 354, 2, 'B売価', 0, 0), (1, 354, 10, 'Z', 0, 0)")
-                   fncStartMain()
-                   Assert.Equal("", fncInitDB())
+                   Assert.Equal("", StartModule(Sub() Db.Execute(
+                       "INSERT INTO SNAME (KAISYA, MAIN, SUB, NM, VALUE1, VALUE2) VALUES (1, 999, 49, '', 1, 0), (1, 999, 50, '', 1, 0)," &
+                       " (1, 999, 60, '', 1, 0), (1, 999, 336, '', 1, 0), (1, 999, 257, '', 1, 0), (1, 999, 346, '', 4, 20)," &
+                       " (1, 354, 1, 'A原価', 0, 0), (1, 354, 2, 'B売価', 0, 0), (1, 354, 10, 'Z', 0, 0)")))
                    Assert.Equal(29, gintJan2Hedda)
                    Assert.True(gblnColorNameType)
                    Assert.True(gblnSizeNameType)
@@ -27,7 +24,6 @@ Public Class MasterTests
                    ' TAXMF 1 changed from 8 to 10 on 2019-10-01; SYSTM's rounding is 4 (四捨五入).
                    Assert.Equal(10D, gdec税率)
                    Assert.Equal(4, gint端数処理)
-                   gobjCommDB.CommConnection.Close()
                End Sub)
     End Sub
 
@@ -57,11 +53,7 @@ Public Class MasterTests
     Public Sub StartUpStopsWithoutATwoDigitJanHeader()
         Ui.Run(Sub()
                    For Each strSQL As String In {"DELETE FROM SNAME WHERE MAIN = 999 AND SUB = 48", "UPDATE SNAME SET VALUE2 = 123 WHERE MAIN = 999 AND SUB = 48"}
-                       Settings.Restore()
-                       Db.Reset()
-                       Db.Execute(strSQL)
-                       fncStartMain()
-                       Assert.StartsWith("２段目のＪＡＮコード作成パラメータ(先頭２桁）が不正です。", fncInitDB())
+                       Assert.StartsWith("２段目のＪＡＮコード作成パラメータ(先頭２桁）が不正です。", StartModule(Sub() Db.Execute(strSQL)))
                        gobjCommDB.CommConnection.Close()
                    Next
                End Sub)
@@ -70,26 +62,19 @@ Public Class MasterTests
     <Fact>
     Public Sub TheTaxRateIsTheOneInForceOnTheDate()
         Ui.Run(Sub()
-                   Settings.Restore()
-                   Db.Reset()
-                   fncStartMain()
-                   fncInitDB()
+                   StartModule()
                    Assert.Equal(8D, gobjTaxmf.GetTaxInfo(1, 20190930).RITU)
                    Assert.Equal(10D, gobjTaxmf.GetTaxInfo(1, 20191001).RITU)
                    ' ZDATE 0: the first rate stays in force.
                    Assert.Equal(8D, gobjTaxmf.GetTaxInfo(2, 20991231).RITU)
                    Assert.Null(gobjTaxmf.GetTaxInfo(3, 20240101))
-                   gobjCommDB.CommConnection.Close()
                End Sub)
     End Sub
 
     <Fact>
     Public Sub ReadingSeveralNamesThatDoNotExistKeepsTheFirstRecord()
         Ui.Run(Sub()
-                   Settings.Restore()
-                   Db.Reset()
-                   fncStartMain()
-                   fncInitDB()
+                   StartModule()
                    With gobjSName
                        .mintKaisya = 1
                        .mintFromMain = 354
@@ -101,7 +86,6 @@ Public Class MasterTests
                        .mudtSNAME(0).mlngSUB = 48
                        Assert.True(.fncその他名_get())
                    End With
-                   gobjCommDB.CommConnection.Close()
                End Sub)
     End Sub
 

@@ -32,7 +32,6 @@ Public Class StartTests
                    Assert.Equal("", fncInitDB())
                    Assert.Equal(ConnectionState.Open, gobjCommDB.CommConnection.State)
                    Assert.Equal(CInt(Today.ToString("yyyyMMdd")), gintSTART_Date)
-                   gobjCommDB.CommConnection.Close()
                End Sub)
     End Sub
 
