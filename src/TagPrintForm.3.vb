@@ -112,6 +112,18 @@ Partial Public Class TagPrintForm
 
     End Sub
 
+    ' Under Mono a key typed into the grid's editing box reaches ProcessCmdKey but not KeyPreview / KeyDown:
+    ' F1 to F12 are handed to frmH0310YA_KeyDown from here, after the typed value is committed.
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+        Dim keyCode As Keys = keyData And Keys.KeyCode
+        If keyCode >= Keys.F1 AndAlso keyCode <= Keys.F12 AndAlso dgvTAG.EditingControl IsNot Nothing AndAlso dgvTAG.EditingControl.Focused Then
+            dgvTAG.EndEdit()
+            frmH0310YA_KeyDown(Me, New KeyEventArgs(keyData))
+            Return True
+        End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
+
     Private Sub btn01_Click(sender As Object, e As EventArgs) Handles btn01.Click
         ' Starts as No, so nothing is deleted unless the user confirms, even in ASP mode.
         Dim result As DialogResult = Windows.Forms.DialogResult.No

@@ -87,8 +87,28 @@ Partial Public Class TagPrintForm
     End Sub
 
     ' Under Mono a check box click raises no CurrentCellDirtyStateChanged, so its content click commits.
+    ' Mono's box also knows Boolean values only (its formatted value stays the query's 0 / 1): it draws no
+    ' tick for 1 and a click makes any value True. There the click commits the opposite of the mark, and
+    ' CellPainting draws the mark.
     Private Sub dgvTAG_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvTAG.CellContentClick
-        If e.ColumnIndex = 9 Then dgvTAG.CommitEdit(DataGridViewDataErrorContexts.Commit)
+        If e.ColumnIndex = 9 Then
+            Dim cell As DataGridViewCell = dgvTAG.Rows(e.RowIndex).Cells(9)
+            If TypeOf cell.FormattedValue IsNot Boolean Then
+                CType(cell, IDataGridViewEditingCell).EditingCellFormattedValue = Not CBool(cell.Value)
+                dgvTAG.EndEdit()
+            Else
+                dgvTAG.CommitEdit(DataGridViewDataErrorContexts.Commit)
+            End If
+        End If
+    End Sub
+
+    Private Sub dgvTAG_CellPainting(sender As Object, e As DataGridViewCellPaintingEventArgs) Handles dgvTAG.CellPainting
+        If e.ColumnIndex = 9 AndAlso e.RowIndex >= 0 AndAlso TypeOf e.FormattedValue IsNot Boolean Then
+            e.Paint(e.ClipBounds, e.PaintParts And Not DataGridViewPaintParts.ContentForeground)
+            CheckBoxRenderer.DrawCheckBox(e.Graphics, New Point(e.CellBounds.X + (e.CellBounds.Width - 13) \ 2, e.CellBounds.Y + (e.CellBounds.Height - 13) \ 2),
+                                          If(CBool(e.Value), VisualStyles.CheckBoxState.CheckedNormal, VisualStyles.CheckBoxState.UncheckedNormal))
+            e.Handled = True
+        End If
     End Sub
 
     Private Sub dgvSyohn_SelectionChanged(sender As Object, e As EventArgs) Handles dgvTAG.SelectionChanged

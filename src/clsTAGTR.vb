@@ -38,6 +38,13 @@ Namespace clsTAGTR
                         table.Load(reader)
                     End Using
                 End Using
+                ' PostgreSQL gives the aliases back in lower case: each column takes the spelling of the grid
+                ' column bound to it, through which a header click sorts.
+                If gdgvTag IsNot Nothing Then
+                    For Each col As DataGridViewColumn In gdgvTag.Columns
+                        If table.Columns.Contains(col.DataPropertyName) Then table.Columns(col.DataPropertyName).ColumnName = col.DataPropertyName
+                    Next
+                End If
                 Return table.Rows.Count
             Catch ex As Exception
                 Return -1

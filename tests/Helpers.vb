@@ -200,15 +200,19 @@ Friend Module Keyboard
         Pump(100)
     End Sub
 
-    ''' <summary>Presses the keys on the focused control (the loop makes the characters).</summary>
+    ''' <summary>
+    ''' Presses the keys on the focused control, pre-processed (ProcessCmdKey, dialog keys) as the program's
+    ''' message loop does; DoEvents makes the characters.
+    ''' </summary>
     Sub Press(ByVal frm As Form, ParamArray keys() As Keys)
         For Each key As Keys In keys
             Dim ctrl As Control = frm.ActiveControl
             While TypeOf ctrl Is ContainerControl AndAlso CType(ctrl, ContainerControl).ActiveControl IsNot Nothing
                 ctrl = CType(ctrl, ContainerControl).ActiveControl
             End While
-            Post(ctrl, &H100, key)
-            Post(ctrl, &H101, key)
+            Dim msg As Message = Message.Create(ctrl.Handle, &H100, New IntPtr(key), IntPtr.Zero)
+            If ctrl.PreProcessControlMessage(msg) <> PreProcessControlState.MessageProcessed Then Post(ctrl, &H100, key)
+            If Not ctrl.IsDisposed Then Post(ctrl, &H101, key)
             Pump(50)
         Next
     End Sub

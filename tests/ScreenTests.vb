@@ -75,7 +75,7 @@ Public Class ScreenTests
     End Sub
 
     <Fact>
-    Public Sub GridCountsTakeDigitsMemosTakeTextAndTheCompleteBoxCommitsAtOnce()
+    Public Sub GridCountsTakeDigitsAndMemosTakeText()
         Ui.Run(Sub()
                    Using New Dialogs()
                        Dim frm As TagPrintForm = StartForm()
@@ -91,9 +91,63 @@ Public Class ScreenTests
                        Press(frm, Keys.End)
                        Type(frm, "a7")
                        Assert.Equal("メモa7", grid.EditingControl.Text)
+                   End Using
+               End Sub)
+    End Sub
 
+    <Fact>
+    Public Sub F12WhileACountIsEditedWritesTheTypedCountOnce()
+        Ui.Run(Sub()
+                   Using New Dialogs()
+                       File.Delete(TagTests.DataFile)
+                       Dim frm As TagPrintForm = StartForm()
+                       frm.btn11.PerformClick()
+                       ClickCell(frm.dgvTAG, 0, "MAISUU")
+                       Press(frm, Keys.End, Keys.Back)
+                       Type(frm, "5")
+                       Press(frm, Keys.F12)
+                       Dim lines() As String = File.ReadAllLines(TagTests.DataFile, Text.Encoding.GetEncoding(932))
+                       Assert.Equal({"5", "AB-1"}, lines.Single().Split(ControlChars.Tab).Take(2))
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AClickOnTheCompleteBoxClearsAMarkAndSetsAnother()
+        Ui.Run(Sub()
+                   Using New Dialogs()
+                       Dim frm As TagPrintForm = StartForm()
+                       frm.btn11.PerformClick()
+                       Dim grid As DataGridView = frm.dgvTAG
+                       frm.btnComplete.PerformClick()
+                       ClickCell(grid, 0, "Complete")
                        ClickCell(grid, 1, "Complete")
-                       Assert.True(CBool(grid.Rows(1).Cells("Complete").Value))
+                       Assert.Equal(Of Object)(0, grid.Rows(0).Cells("Complete").Value)
+                       Assert.Equal(Of Object)(1, grid.Rows(1).Cells("Complete").Value)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AHeaderClickSortsTheRowsAndF12WritesTheSelectedOne()
+        Ui.Run(Sub()
+                   Using New Dialogs()
+                       File.Delete(TagTests.DataFile)
+                       Dim frm As TagPrintForm = StartForm(Sub() Db.Execute("UPDATE TAGTR SET HINBAN = 'A' WHERE DENP = 1003"))
+                       Dim grid As DataGridView = frm.dgvTAG
+                       frm.btn11.PerformClick()
+                       Dim intColumns As Integer = gdtbPrint.Columns.Count
+                       frm.btn11.PerformClick()
+                       frm.btn11.PerformClick()
+                       Assert.Equal(intColumns, gdtbPrint.Columns.Count)
+                       Dim rect As Rectangle = grid.GetCellDisplayRectangle(grid.Columns("HINBAN").Index, -1, False)
+                       Click(grid, New Point(rect.X + rect.Width \ 2, rect.Y + rect.Height \ 2))
+                       Assert.Equal({"A", "AB-1", "AB-1", "O'NEIL"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("HINBAN").Value.ToString))
+                       frm.btn06.PerformClick()
+                       grid.Rows(0).Selected = True
+                       frm.btn12.PerformClick()
+                       Dim lines() As String = File.ReadAllLines(TagTests.DataFile, Text.Encoding.GetEncoding(932))
+                       Assert.Equal({"1", "A"}, lines.Single().Split(ControlChars.Tab).Take(2))
                    End Using
                End Sub)
     End Sub

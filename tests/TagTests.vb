@@ -3,7 +3,7 @@ Imports System.Text
 ''' <summary>The tag data jobs: F11 search, F5/F6, F12 data file, 完了 and deletion, F3 (issue 5).</summary>
 Public Class TagTests
 
-    Private Shared ReadOnly DataFile As String = Path.Combine(AppDir(), "Label", "YA0310Tag.Dat")
+    Friend Shared ReadOnly DataFile As String = Path.Combine(AppDir(), "Label", "YA0310Tag.Dat")
 
     Private Shared Function Cell(ByVal frm As TagPrintForm, ByVal row As Integer, ByVal column As String) As String
         Return frm.dgvTAG.Rows(row).Cells(column).Value.ToString
