@@ -1,4 +1,4 @@
-''' <summary>The condition fields, grid editing, the print program update and the command line (issue 7).</summary>
+''' <summary>The condition fields, grid editing and sorting, the print program update and the command line (issue 7).</summary>
 Public Class ScreenTests
 
     ''' <summary>Visible and inside the part of its group box that the form shows.</summary>
@@ -19,6 +19,11 @@ Public Class ScreenTests
         Dim rect As Rectangle = grid.GetCellDisplayRectangle(grid.Columns(column).Index, row, False)
         Click(grid, New Point(rect.X + rect.Width \ 2, rect.Y + rect.Height \ 2))
     End Sub
+
+    ''' <summary>The count and 品番 of the data file's one line.</summary>
+    Private Shared Function DataFileLineStart() As IEnumerable(Of String)
+        Return File.ReadAllLines(TagTests.DataFile, Text.Encoding.GetEncoding(932)).Single().Split(ControlChars.Tab).Take(2)
+    End Function
 
     Private Shared Function Focused(ByVal frm As TagPrintForm) As String
         Return frm.ActiveControl.Name
@@ -106,8 +111,7 @@ Public Class ScreenTests
                        Press(frm, Keys.End, Keys.Back)
                        Type(frm, "5")
                        Press(frm, Keys.F12)
-                       Dim lines() As String = File.ReadAllLines(TagTests.DataFile, Text.Encoding.GetEncoding(932))
-                       Assert.Equal({"5", "AB-1"}, lines.Single().Split(ControlChars.Tab).Take(2))
+                       Assert.Equal({"5", "AB-1"}, DataFileLineStart())
                    End Using
                End Sub)
     End Sub
@@ -146,8 +150,7 @@ Public Class ScreenTests
                        frm.btn06.PerformClick()
                        grid.Rows(0).Selected = True
                        frm.btn12.PerformClick()
-                       Dim lines() As String = File.ReadAllLines(TagTests.DataFile, Text.Encoding.GetEncoding(932))
-                       Assert.Equal({"1", "A"}, lines.Single().Split(ControlChars.Tab).Take(2))
+                       Assert.Equal({"1", "A"}, DataFileLineStart())
                    End Using
                End Sub)
     End Sub
