@@ -144,8 +144,7 @@ Public Class ScreenTests
                        frm.btn11.PerformClick()
                        frm.btn11.PerformClick()
                        Assert.Equal(intColumns, gdtbPrint.Columns.Count)
-                       Dim rect As Rectangle = grid.GetCellDisplayRectangle(grid.Columns("HINBAN").Index, -1, False)
-                       Click(grid, New Point(rect.X + rect.Width \ 2, rect.Y + rect.Height \ 2))
+                       ClickCell(grid, -1, "HINBAN")
                        Assert.Equal({"A", "AB-1", "AB-1", "O'NEIL"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("HINBAN").Value.ToString))
                        frm.btn06.PerformClick()
                        grid.Rows(0).Selected = True
