@@ -1763,7 +1763,6 @@ Partial Class TagPrintForm
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
-        Me.ClientSize = New System.Drawing.Size(1011, 711)
         Me.ControlBox = False
         Me.Controls.Add(Me.btnDownLoadProg)
         Me.Controls.Add(Me.btnComplete)
@@ -1786,6 +1785,7 @@ Partial Class TagPrintForm
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Tag = ""
         Me.Text = "F0310YA ラベル印刷"
+        Me.ClientSize = New System.Drawing.Size(1011, 711)
         CType(Me.dgvTAG, System.ComponentModel.ISupportInitialize).EndInit()
         Me.cntPanel1.ResumeLayout(False)
         Me.GroupBox1.ResumeLayout(False)

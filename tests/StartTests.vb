@@ -17,6 +17,8 @@ Public Class StartTests
                        Assert.Equal("1", HeaderText(frm, 6))
                        Assert.Equal("00001", HeaderText(frm, 8))
                        Assert.Equal("山田", HeaderText(frm, 9))
+                       ' The function-key panel is 5 px wider than the designer's client area; its height must fit.
+                       Assert.InRange(frm.cntPanel1.Bottom, 0, frm.ClientSize.Height)
                    End Using
                End Sub)
     End Sub
