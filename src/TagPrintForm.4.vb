@@ -120,13 +120,16 @@ Partial Public Class TagPrintForm
             strMessage = "タグデータの作成に失敗しました。 " & vbCrLf & _
              "      処理を中止します"
             MessageBox.Show(strMessage, "確認", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            lblMessage.Text = ""
         End Try
 
 ' Cancel, error and normal completion all reach this point, so the cursor and button 12 are
-' always restored.
+' always restored; the completion message is shown only when the run was neither cancelled nor failed.
 ext:
         '19.完了メッセージに変更
-        lblMessage.Text = " タグのﾃﾞｰﾀﾌｧｲﾙを作成しました。印刷ﾌﾟﾛｸﾞﾗﾑ (TS0310H2) で印刷して下さい。" : lblMessage.Refresh()
+        If strMessage = "" And mblnFlgCancel = False Then
+            lblMessage.Text = " タグのﾃﾞｰﾀﾌｧｲﾙを作成しました。印刷ﾌﾟﾛｸﾞﾗﾑ (TS0310H2) で印刷して下さい。" : lblMessage.Refresh()
+        End If
         btn12.Visible = True : lbl12.Visible = True
 
 

@@ -677,9 +677,10 @@ Module modH0310YA
         strJAN2 = gintJan2Hedda.ToString
 
         MakeJAN2_10 = -1
-        ' ToString keeps the decimal's own text, so a whole value of up to 10 digits yields 12
-        ' characters. For example, 1980 gives the header plus "0000001980". More digits give -1.
-        strJAN2 = strJAN2 & decUKIN.ToString.PadLeft(10, "0"c)
+        ' The "0000000000" format rounds a fractional price to a whole number, so a value of up to
+        ' 10 digits yields 12 characters. For example, 1980 or 1980.00 gives the header plus
+        ' "0000001980". More digits give -1.
+        strJAN2 = strJAN2 & decUKIN.ToString("0000000000")
 
         If strJAN2.Length = 12 Then
             gobjJan.mlngInJAN = CLng(strJAN2)
@@ -921,13 +922,13 @@ Module modH0310YA
         strJAN2 = ""
         strJAN1 = lngCD.ToString
 
-        ' This uses the same first-6-digit split as GetJAN1_下駄下文字, but without gint下駄 and without
-        ' flooring. The cost text must be at most 6 characters to keep the input at 12 digits.
+        ' This uses the same first-6-digit split and flooring as GetJAN1_下駄下文字, but without
+        ' gint下駄. The cost must have at most 6 digits to keep the input at 12 digits.
         If strJAN1.ToString.Length > 12 Then
 
             strJAN2 = String.Format("{0}{1}{2}", strJAN1.Substring(0, 2),
                                            strJAN1.Substring(2, 4),
-                                           decDKIN.ToString.PadLeft(6, "0"c))
+                                           Int(decDKIN).ToString.PadLeft(6, "0"c))
 
             gobjJan.mlngInJAN = CLng(strJAN2)
 

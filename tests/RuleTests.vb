@@ -17,6 +17,9 @@ Public Class RuleTests
         Assert.Equal(4912340015001L, MakeJAN1_DKIN(4912345678904L, 1500D))
         Assert.Equal(0L, MakeJAN1_DKIN(4912345678904L, 1234567D))
         Assert.Equal(0L, MakeJAN1_DKIN(491234567890L, 1500D))
+        ' A price or cost read with a scale or a fraction: 1980.00 as 1980, the cost 1500.70 floored.
+        Assert.Equal(2900000019805L, MakeJAN2_10(1980.00D))
+        Assert.Equal(4912340015001L, MakeJAN1_DKIN(4912345678904L, 1500.70D))
         gint下駄 = 0
     End Sub
 
