@@ -707,13 +707,13 @@ ext:
 
     End Sub
     Private Sub txtTenpo_To_Validated(sender As Object, e As EventArgs) Handles txtTenpo_To.Validated
-        Dim intString As Integer
-        intString = fncCheck_CInt(txtTenpo_To.Text)
+        Dim intTenpo_To As Integer
+        intTenpo_To = fncCheck_CInt(txtTenpo_To.Text)
         ' For stores the upper limit is 99999. A code of 99999 or more, or of 0 or less,
         ' clears the name.
-        If intString < 99999 AndAlso 0 < intString Then
+        If intTenpo_To < 99999 AndAlso 0 < intTenpo_To Then
             '正しく入力されたConditionコードのとき
-            lblTenpoNM_To.Text = fncGetNM_MyTable(gdtbTENPO, intString)
+            lblTenpoNM_To.Text = fncGetNM_MyTable(gdtbTENPO, intTenpo_To)
         Else
             lblTenpoNM_To.Text = ""
         End If
@@ -781,7 +781,7 @@ ext:
 
     End Sub
 
-    Private Sub txtDenp_KeyDown(sender As Object, e As KeyEventArgs) Handles txtJAN.KeyDown
+    Private Sub txtJAN_KeyDown(sender As Object, e As KeyEventArgs) Handles txtJAN.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             btn11.Focus() : lblMessage.Text = "F11 検索 で未発行データを抽出して下さい" : lblMessage.Refresh()
@@ -789,7 +789,7 @@ ext:
     End Sub
 
 
-    Private Sub DataGridView1_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvTAG.EditingControlShowing
+    Private Sub dgvTAG_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles dgvTAG.EditingControlShowing
         '編集のために表示されているコントロールを取得
         Me.TextEditCtrl = CType(e.Control, DataGridViewTextBoxEditingControl)
         'イベントハンドラを追加

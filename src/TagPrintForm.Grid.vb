@@ -30,7 +30,7 @@ Partial Public Class TagPrintForm
         End If
     End Sub
 
-    Private Sub DataGridView1_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTAG.CellEndEdit
+    Private Sub dgvTAG_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvTAG.CellEndEdit
         ' RemoveHandler on a handler that is not attached raises no error.
         RemoveHandler TextEditCtrl.KeyPress, AddressOf TextEditCtrl_KeyPress
         RemoveHandler TextEditCtrl.TextChanged, AddressOf TextEditCtrl_TextChanged
@@ -111,7 +111,7 @@ Partial Public Class TagPrintForm
         End If
     End Sub
 
-    Private Sub dgvSyohn_SelectionChanged(sender As Object, e As EventArgs) Handles dgvTAG.SelectionChanged
+    Private Sub dgvTAG_SelectionChanged(sender As Object, e As EventArgs) Handles dgvTAG.SelectionChanged
         ' SelectedRows counts whole selected rows only. Single selected cells are not counted.
         lbl選択件数.Text = dgvTAG.SelectedRows.Count.ToString '選択された行の数を取得
         lbl選択件数.Refresh()

@@ -363,66 +363,66 @@ Partial Public Class TagPrintForm
             With gdtbPrint
                 ' The loop below writes into every computed column, so all columns are made
                 ' writable first.
-                For Each cols As DataColumn In .Columns
-                    cols.ReadOnly = False
+                For Each col As DataColumn In .Columns
+                    col.ReadOnly = False
                 Next
             End With
             ' Cleared on each search so the warning lists only this run's failures.
             mlstErrJan.Clear()
             With gdtbPrint
-                For Each rows As DataRow In .Rows
+                For Each row As DataRow In .Rows
 
                     ' A code of 0 (the query default) means no comment, so the name is left blank.
-                    If CInt(rows("CM1_CD")) > 0 Then
-                        rows("CM1") = fncGetNM_MyTable(gdtbCM, rows("CM1_CD"))
+                    If CInt(row("CM1_CD")) > 0 Then
+                        row("CM1") = fncGetNM_MyTable(gdtbCM, row("CM1_CD"))
                     Else
-                        rows("CM1") = ""
+                        row("CM1") = ""
                     End If
-                    If CInt(rows("CM2_CD")) > 0 Then
-                        rows("CM2") = fncGetNM_MyTable(gdtbCM, rows("CM2_CD"))
+                    If CInt(row("CM2_CD")) > 0 Then
+                        row("CM2") = fncGetNM_MyTable(gdtbCM, row("CM2_CD"))
                     Else
-                        rows("CM2") = ""
+                        row("CM2") = ""
                     End If
-                    rows("KISETU_NM") = fncGetNM_MyTable(gdtbKISETU, rows("KISETU"))
+                    row("KISETU_NM") = fncGetNM_MyTable(gdtbKISETU, row("KISETU"))
                     If gblnSizeALL Then
-                        rows("SIZE_ALL") = Get_AllSize(rows("SIIRE").ToString, rows("HINBAN").ToString)
+                        row("SIZE_ALL") = Get_AllSize(row("SIIRE").ToString, row("HINBAN").ToString)
                     Else
-                        rows("SIZE_ALL") = ""
+                        row("SIZE_ALL") = ""
                     End If
                     ' Stored back as Integer; CInt rounds halves to even and throws
                     ' OverflowException outside the Int32 range.
-                    rows("MAISUU") = CInt(rows("MAISUU"))
-                    rows("KOSU") = CInt(rows("KOSU"))
-                    rows("UKIN") = CInt(rows("UKIN"))
-                    rows("UKINS") = CInt(rows("UKINS"))
-                    rows("DKIN") = CInt(rows("DKIN"))
-                    rows("DKINS") = CInt(rows("DKINS"))
-                    rows("TEIKA") = CInt(rows("TEIKA"))
+                    row("MAISUU") = CInt(row("MAISUU"))
+                    row("KOSU") = CInt(row("KOSU"))
+                    row("UKIN") = CInt(row("UKIN"))
+                    row("UKINS") = CInt(row("UKINS"))
+                    row("DKIN") = CInt(row("DKIN"))
+                    row("DKINS") = CInt(row("DKINS"))
+                    row("TEIKA") = CInt(row("TEIKA"))
                     '税変換
                     Dim zeidist As Integer = 1
                     With gobjSYOHN.mudtSYOHN(0)
                         .mintKAISYA = gintIni会社
-                        .mintTENPO = CInt(rows("TENPO"))
-                        .mlngCD = CLng(rows("CD"))
+                        .mintTENPO = CInt(row("TENPO"))
+                        .mlngCD = CLng(row("CD"))
                         If gobjSYOHN.fnc商品_get Then
                             zeidist = gobjSYOHN.mudtSYOHN(0).EffectiveTaxNo1
                             ' Tax type 2 gets a rate of 0 without a tax-table lookup.
                             If gobjSYOHN.mudtSYOHN(0).EffectiveUriTax = 2 Then
-                                rows("TaxRate") = 0
+                                row("TaxRate") = 0
                             Else
                                 ' The rate is looked up by tax number as of the record's S_DATE.
-                                Dim idate As Integer = rows("S_DATE")
+                                Dim idate As Integer = row("S_DATE")
                                 Dim objTaxInfo As TaxMaster.TaxInfo
                                 objTaxInfo = gobjTaxmf.GetTaxInfo(zeidist, idate)
                                 If Not objTaxInfo Is Nothing Then
-                                    rows("TaxRate") = objTaxInfo.RITU
+                                    row("TaxRate") = objTaxInfo.RITU
                                 Else
                                     ' With no matching tax entry the rate stays at the query
                                     ' default of 0 and the code is reported.
                                     mlstErrJan.Add(gobjSYOHN.mudtSYOHN(0).mlngCD)
                                 End If
                             End If
-                            rows("CLASS") = gobjSYOHN.mudtSYOHN(0).mintCLASS
+                            row("CLASS") = gobjSYOHN.mudtSYOHN(0).mintCLASS
                         Else
                             ' An unknown product keeps CLASS and TaxRate at 0 and is reported.
                             mlstErrJan.Add(gobjSYOHN.mudtSYOHN(0).mlngCD)
@@ -430,31 +430,31 @@ Partial Public Class TagPrintForm
                     End With
 
 
-                    rows("SIIRE_NM") = fncGetNM_MyTable(gdtbSIIRE, rows("SIIRE"))
-                    rows("MAKER_NM") = Trim(rows("MAKER_NM").ToString)
+                    row("SIIRE_NM") = fncGetNM_MyTable(gdtbSIIRE, row("SIIRE"))
+                    row("MAKER_NM") = Trim(row("MAKER_NM").ToString)
 
-                    lng_jan = MakeJAN2(rows("BUMON"), rows("UKINS"))
+                    lng_jan = MakeJAN2(row("BUMON"), row("UKINS"))
                     ' CD2 is only replaced by a positive code; otherwise it keeps the 0 from the
                     ' query.
                     If lng_jan > 0 Then
-                        rows("CD2") = lng_jan
+                        row("CD2") = lng_jan
                     End If
                     'Makeの仕方が違う
                     If gintJan2_UKIN = 1 Then
-                        lng_jan = MakeJAN2_10(rows("UKIN"))
+                        lng_jan = MakeJAN2_10(row("UKIN"))
                     Else
-                        lng_jan = MakeJAN2(rows("BUMON"), rows("UKIN"))
+                        lng_jan = MakeJAN2(row("BUMON"), row("UKIN"))
                     End If
                     If lng_jan > 0 Then
-                        rows("JAN2_UKIN") = lng_jan
+                        row("JAN2_UKIN") = lng_jan
                     End If
 
-                    str部門名 = fncGetNM_MyTable(gdtbBUNRI, rows("BUMON"))
+                    str部門名 = fncGetNM_MyTable(gdtbBUNRI, row("BUMON"))
                     ' A non-numeric name gives BUNRI 0.
                     If IsNumeric(str部門名) = False Then
-                        rows("BUNRI") = 0
+                        row("BUNRI") = 0
                     Else
-                        rows("BUNRI") = CInt(str部門名)
+                        row("BUNRI") = CInt(str部門名)
                     End If
 
                 Next

@@ -15,7 +15,7 @@ Module modH0310YA
     Public gintIni端末 As Integer
     Public gstrIni端末名称 As String
     Public glngIni担当者 As Long
-    Public gintInt複数起動 As Integer
+    Public gintIni複数起動 As Integer
     Public gstrIniオラクル As String
     Public gstrIniCSV_READ_PATH As String           '入力PATH名前設定
     Public gstrIniCSV_READ_PATHLast As String       '入力PATH名前設定（最後に選択された入力PATH）
@@ -168,7 +168,7 @@ Module modH0310YA
         gintIni端末 = CType(gobjCommDB.Xml初期設定.Xml端末, Integer)
         gstrIni端末名称 = gobjCommDB.Xml初期設定.Xml端末名称
         glngIni担当者 = CType(gobjCommDB.Xml初期設定.Xml担当者, Long)  '必須
-        gintInt複数起動 = CType(gobjCommDB.Xml初期設定.Xml複数起動, Integer)
+        gintIni複数起動 = CType(gobjCommDB.Xml初期設定.Xml複数起動, Integer)
         gstrIniオラクル = gobjCommDB.Xml初期設定.Xmlオラクル
         gstrIniCSV_READ_PATH = gobjCommDB.Xml初期設定.XmlCSV_READ_PATH
         gstrIniCSV_READ_PATHLast = gobjCommDB.Xml初期設定.XmlCSV_READ_PATHLast
