@@ -341,9 +341,9 @@ ext:
             .mcntHP_Init()
 
             If gblnASP = True Then
-                .mcntHP_NAME(0) = "タグファイル 作成".ToString
+                .mcntHP_NAME(0) = "タグファイル 作成"
             Else
-                .mcntHP_NAME(0) = "タ グ 発 行".ToString
+                .mcntHP_NAME(0) = "タ グ 発 行"
             End If
 
             .mcntHP_NAME(1) = "WelreNo"
@@ -512,7 +512,7 @@ ext:
         Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
         xmlSz = New XmlSerializer(GetType(XmlData))
         Try
-            Using sr As New StreamReader((strFileName), enc)
+            Using sr As New StreamReader(strFileName, enc)
                 Me.mudtDR300 = CType(xmlSz.Deserialize(sr), XmlData)
             End Using
 
@@ -531,7 +531,7 @@ ext:
         Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding("Shift_JIS")
         xmlSz = New XmlSerializer(GetType(XmlMyIni))
         Try
-            Using sr As New StreamReader((strFileName), enc)
+            Using sr As New StreamReader(strFileName, enc)
                 Me.mudtMyIni = CType(xmlSz.Deserialize(sr), XmlMyIni)
             End Using
 

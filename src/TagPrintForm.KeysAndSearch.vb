@@ -595,16 +595,16 @@ Partial Public Class TagPrintForm
         '********************************************
         '仕入先　伝票　未発行選択　でのオプション指定
         '********************************************
-        If CInt(fncCheck_CInt(txtSiire.Text)) > 0 Then
-            sqlSTR = sqlSTR & "  AND coalesce(SIIRE  ,0 )  = " & CInt(fncCheck_CInt(txtSiire.Text)).ToString
+        If fncCheck_CInt(txtSiire.Text) > 0 Then
+            sqlSTR = sqlSTR & "  AND coalesce(SIIRE  ,0 )  = " & fncCheck_CInt(txtSiire.Text).ToString
         End If
-        If CInt((fncCheck_CInt(txtDenp.Text))) > 0 Then
-            sqlSTR = sqlSTR & "  AND coalesce(DENP   ,0 )  = " & CInt(fncCheck_CInt(txtDenp.Text)).ToString
+        If fncCheck_CInt(txtDenp.Text) > 0 Then
+            sqlSTR = sqlSTR & "  AND coalesce(DENP   ,0 )  = " & fncCheck_CInt(txtDenp.Text).ToString
         End If
 
         ' With a JAN filter the newest S_DATE comes first within each DENPNO.
-        If CDec(fncCheck_CDec(txtJAN.Text)) > 0 Then
-            sqlSTR = sqlSTR & "  AND coalesce(JAN   ,0 )  = " & CDec(fncCheck_CDec(txtJAN.Text)).ToString
+        If fncCheck_CDec(txtJAN.Text) > 0 Then
+            sqlSTR = sqlSTR & "  AND coalesce(JAN   ,0 )  = " & fncCheck_CDec(txtJAN.Text).ToString
             '2019/01/20
             sqlSTR = sqlSTR & " ORDER BY DENPNO, S_DATE desc"
         Else

@@ -887,7 +887,7 @@ Module modH0310YA
 
         ' Only a code of 13 or more digits is used. Its first 6 digits are kept and the rest is
         ' replaced by the cost, so shorter codes return "".
-        If strJAN1.ToString.Length > 12 Then
+        If strJAN1.Length > 12 Then
 
             strJAN2 = String.Format("{0}-{1}-{2}-", strJAN1.Substring(0, 2),
                                            strJAN1.Substring(2, 4),
@@ -924,7 +924,7 @@ Module modH0310YA
 
         ' This uses the same first-6-digit split and flooring as GetJAN1_下駄下文字, but without
         ' gint下駄. The cost must have at most 6 digits to keep the input at 12 digits.
-        If strJAN1.ToString.Length > 12 Then
+        If strJAN1.Length > 12 Then
 
             strJAN2 = String.Format("{0}{1}{2}", strJAN1.Substring(0, 2),
                                            strJAN1.Substring(2, 4),
