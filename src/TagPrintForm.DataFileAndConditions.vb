@@ -483,8 +483,6 @@ ext:
     'Printer 選択
     Private Sub SetPrinterDrivers(ByVal strFindPrinter As String, ByVal cbo As ComboBox)
 
-        Dim ps As New System.Drawing.Printing.PrinterSettings
-
         '登録されている全てのプリンターを列挙する
         For Each strPnr As String In System.Drawing.Printing.PrinterSettings.InstalledPrinters
             '(この中に入るプリンタ選択が好きなだけ出来るようになってます)

@@ -2,7 +2,6 @@ Partial Public Class TagPrintForm
     Inherits Form
 
     Private Sub frmH0310YA_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        Dim strMsg As String
         ' Staff, level and CSV path are copied back into the settings before the shared shutdown
         ' runs and the connection closes.
         gobjCommDB.Xml初期設定.Xml担当者 = glngIni担当者.ToString
@@ -47,8 +46,6 @@ Partial Public Class TagPrintForm
     End Sub
 
     Private Sub frmH0310YA_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        Dim EVevent As System.EventArgs
-        EVevent = Nothing
 
 
         Select Case e.KeyCode
@@ -68,15 +65,15 @@ Partial Public Class TagPrintForm
                 End If
             Case Keys.F1
                 If btn01.Visible = True Then
-                    btn01_Click(sender, EVevent)
+                    btn01_Click(sender, Nothing)
                 End If
             Case Keys.F2
                 If btn02.Visible = True Then
-                    btn02_Click(sender, EVevent)
+                    btn02_Click(sender, Nothing)
                 End If
             Case Keys.F3
                 If btn03.Visible = True Then
-                    btn03_Click(sender, EVevent)
+                    btn03_Click(sender, Nothing)
                 End If
             Case Keys.F4
                 If btn04.Visible = True Then
@@ -86,11 +83,11 @@ Partial Public Class TagPrintForm
                 End If
             Case Keys.F5
                 If btn05.Visible = True Then
-                    btn05_Click(sender, EVevent)
+                    btn05_Click(sender, Nothing)
                 End If
             Case Keys.F6
                 If btn06.Visible = True Then
-                    btn06_Click(sender, EVevent)
+                    btn06_Click(sender, Nothing)
                 End If
             Case Keys.F7
                 ' F7 runs whether or not its button is visible, then puts focus on the grid.
@@ -102,7 +99,7 @@ Partial Public Class TagPrintForm
                 End If
             Case Keys.F11
                 If btn11.Visible = True Then
-                    btn11_Click(sender, EVevent)
+                    btn11_Click(sender, Nothing)
                 End If
             Case Keys.F12
                 If btn12.Visible = True Then
@@ -330,14 +327,11 @@ Partial Public Class TagPrintForm
         Dim sqlSTR As String
         Dim intRCNT As Integer = -1
         Dim msgSTR As String = ""
-        Dim dateNow As Date
-        Dim str発注日 As String
         Dim lng_jan As Long
         Dim str部門名 As String = ""
         sqlSTR = fncMakePrintSQL()
         intRCNT = -1
         msgSTR = ""
-        Dim idxField As Integer
         str部門名 = ""
         lblMessage.Text = " タグ発行データを抽出中・・・"
         lblMessage.Refresh()
@@ -706,28 +700,6 @@ Partial Public Class TagPrintForm
 #Region "Print"
 
     Public Sub PrintExecute(Optional ByVal blnTestPrint As Boolean = False)
-        Dim strSQL As String = ""
-
-        Dim prndata As String
-        ' 1．プリンタ名を印字(Win95,98は無視),2.倍角指定,3.画面タイプ,4.枚数の条件で分岐
-        Dim bytCopys As Integer = 1
-        Dim prnPath As String
-        Dim flgScreenMode As Boolean      'Win2k以外判別のキー True=Win2k以外
-        Dim dateNow As Date
-        Dim str発注日 As String
-        Dim idx As Integer
-        Dim printName As Object = 1
-
-        Dim blnPrinterType As Boolean = False
-        Dim EAN128_Code1 As String = ""
-        Dim EAN128_Code2 As String = ""
-        Dim EAN128_Ratio1 As Decimal = 0
-        Dim EAN128_Ratio2 As Decimal = 0
-        Dim blnItfCreate As Boolean = False
-
-        prnPath = Application.StartupPath & "\Label\"
-        flgScreenMode = False
-
         ' In ASP mode only CreateExecute(False) runs, whatever blnTestPrint is.
         If gblnASP Then
 

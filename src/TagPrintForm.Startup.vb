@@ -271,9 +271,6 @@ Partial Public Class TagPrintForm
         'ラベルレイアウトファイル初期設定
         SetLayoutFiles(strLabelPath, cboLayout)
 
-        '印刷設定ファイル参照情報取得
-        Dim strWKPrint_Path As String
-        strWKPrint_Path = Application.StartupPath & "\Label\" & "DR300.xml"
         SetPrinterDrivers("SATO", cboPrinter)
 
         subMF_Index_Get_Siire(cboSiire_From)
