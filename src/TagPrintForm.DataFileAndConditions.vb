@@ -246,7 +246,7 @@ ext:
         Dim strMessage As String = ""
         Dim strDir As String = "\\tsclient\c\MATE\Label"
         If gstrDebugASP = "1" Then
-            strDir = Application.StartupPath & "\Label"  'テスト用
+            strDir = Application.StartupPath & C_DIR_LABEL  'テスト用
         End If
 
         blnFind = My.Computer.FileSystem.DirectoryExists(strDir)

@@ -238,7 +238,7 @@ Partial Public Class TagPrintForm
 
 
         'ラベル参照文字列
-        Dim strLabelPath As String = Application.StartupPath & "\Label"
+        Dim strLabelPath As String = Application.StartupPath & C_DIR_LABEL
 
         '----------------------------------
         ' コントロール
@@ -265,7 +265,7 @@ Partial Public Class TagPrintForm
             ' \\tsclient is the Remote Desktop share of the client's drives, so layouts are read
             ' from the user's PC. In debug mode the local folder is used.
             strLabelPath = "\\tsclient\c\MATE\Label"
-            If gstrDebugASP = "1" Then strLabelPath = Application.StartupPath & "\Label"
+            If gstrDebugASP = "1" Then strLabelPath = Application.StartupPath & C_DIR_LABEL
             Call CheckClientDir("ご確認下さい")
         End If
         'ラベルレイアウトファイル初期設定
@@ -276,7 +276,7 @@ Partial Public Class TagPrintForm
         subMF_Index_Get_Siire(cboSiire_From)
         cboSiire_To.DataSource = gdtbMAKER
         cboSiire_To.DisplayMember = "NM"
-        If gstrMakerSiire = "仕入先" Then
+        If gstrMakerSiire = C_SIIRE Then
             lblSiireCD.Text = gstrMakerSiire & " :"
         End If
         ' A maker name from the settings file overrides either label text.

@@ -116,7 +116,7 @@ Module modH0310MF_Get
         ' Both branches fill gdtbMAKER. "仕入先" loads suppliers from SIIRE, and any other value
         ' loads the maker master. Lookups against gdtbMAKER return names from whichever source was
         ' loaded last.
-        If gstrMakerSiire = "仕入先" Then
+        If gstrMakerSiire = C_SIIRE Then
             Dim strSQL As String = ""
 
             ' A null supplier name becomes a single space.

@@ -807,17 +807,17 @@ Module modH0310YA
             End If
             .mintInKaisya = gintIni会社
             Select Case .mintInMaster
-                Case 3  '店舗
+                Case Ms.Tenpo  '店舗
                     .mblnInCond1_Flag = True
                     .mstrInCond1_Name = "店舗:"
                     .mlngInCond1_From = 0
                     .mlngInCond1_To = 999
-                Case 5  '分類
+                Case Ms.Bumon  '分類
                     .mblnInCond1_Flag = True
                     .mstrInCond1_Name = "分類:"
                     .mlngInCond1_From = 0
                     .mlngInCond1_To = 9999
-                Case 8  'ブランド
+                Case Ms.Brand  'ブランド
                     .mblnInCond1_Flag = True
                     .mstrInCond1_Name = "ブランド:"
                     .mlngInCond1_From = 1
