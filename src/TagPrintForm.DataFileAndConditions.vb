@@ -41,7 +41,7 @@ Partial Public Class TagPrintForm
         Me.Cursor = Cursors.WaitCursor
         lblMessage.Text = " タグのデータファイル作成中・・・"
 
-        '18.プログレスバー初期化 
+        'プログレスバー初期化
         With ProgressBar1
             .Maximum = dgvTAG.RowCount
             .Value = 0
@@ -81,7 +81,7 @@ Partial Public Class TagPrintForm
                         End If
 
                         strrec = ""
-                        '20 - 21.印刷文字列を設定
+                        '印刷文字列を設定
                         For intCol = 0 To .Cells.Count - 1
                             strIn = CStr(.Cells(intCol).Value)
                             If strIn.Length = 0 Then
@@ -102,7 +102,7 @@ Partial Public Class TagPrintForm
                         .Cells("Complete").Value = True
 
                     End With
-                    '24.キャンセルされていたら中止
+                    'キャンセルされていたら中止
                     If mblnFlgCancel = True Then GoTo ext
                     'プログレスバー設定 
                     With Me.ProgressBar1
@@ -126,7 +126,7 @@ Partial Public Class TagPrintForm
 ' Cancel, error and normal completion all reach this point, so the cursor and button 12 are
 ' always restored; the completion message is shown only when the run was neither cancelled nor failed.
 ext:
-        '19.完了メッセージに変更
+        '完了メッセージに変更
         If strMessage = "" And mblnFlgCancel = False Then
             lblMessage.Text = " タグのﾃﾞｰﾀﾌｧｲﾙを作成しました。印刷ﾌﾟﾛｸﾞﾗﾑ (TS0310H2) で印刷して下さい。" : lblMessage.Refresh()
         End If

@@ -24,10 +24,6 @@ Partial Public Class TagPrintForm
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents lblS_Date As System.Windows.Forms.Label
-    ''' <summary>
-    ''' Each grid column is a WithEvents field, so a rename here also has to be made in every
-    ''' Handles clause and reference that uses it.
-    ''' </summary>
     Friend WithEvents MAISUU As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents HINBAN As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents S_DATE As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -104,9 +100,6 @@ Partial Public Class TagPrintForm
 
     Private mblnFlagFromTagTR As Boolean       '2021/02/10 タグ屋からの起動かどうか(True:タグ屋からの起動)
 
-    ''' <summary>
-    ''' Nothing until assigned; members must not be read before that.
-    ''' </summary>
     Private mudtDR300 As XmlData
     Private mudtMyIni As XmlMyIni
     Private mblnUseTenpo As Boolean     '2011.08.30 追加
